@@ -72,10 +72,10 @@ Public Class Registration
         Dim NameOriginal        As String           ' The name without any data
         Dim SerialOriginal      As String           ' The serial without any data
 
-        NameLength = Forms.Register.txtName.Text.Length
         ' Carriage returns, line feeds and spaces are stripped from both ends only, so inner
         ' spaces stay part of the name and the serial.
         NameOriginal = Forms.Register.txtName.Text.Trim(Chr(13) & Chr(10) & CStr(" ").ToCharArray())
+        NameLength = NameOriginal.Length
         SerialOriginal = Forms.Register.txtSerial.Text.Trim(Chr(13) & Chr(10) & CStr(" ").ToCharArray())
 
         ' An empty name also clears the serial box, while an empty serial leaves the name as

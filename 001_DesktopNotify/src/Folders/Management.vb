@@ -44,9 +44,9 @@ Public Class Management
     Public Shared Sub LoadFolderFromDisk(Optional ByVal Folder As String = "Default")
         Try
             ' For example, the folder "Default" maps to Default.txt in the settings directory.
-            Dim FileCheck As New IO.FileInfo(Path.Combine(Common.Locations.Path.Settings, Folder) & ".txt")
+            Dim FileCheck As New System.IO.FileInfo(Path.Combine(Common.Locations.Path.Settings, Folder) & ".txt")
             Dim FileData As String
-            Dim Reader As IO.TextReader
+            Dim Reader As System.IO.TextReader
             If FileCheck.Exists = False Then
                 FileCheck = Nothing
                 Exit Sub

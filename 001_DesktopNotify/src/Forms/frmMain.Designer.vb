@@ -478,7 +478,7 @@ Namespace Forms
         '
         'ctxMenu_Register
         '
-        Me.ctxMenu_Register.Enabled = False
+        Me.ctxMenu_Register.Enabled = True
         Me.ctxMenu_Register.Index = 2
         Me.ctxMenu_Register.Text = "Register"
         '

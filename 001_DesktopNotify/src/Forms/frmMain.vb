@@ -222,6 +222,17 @@ Public Class frmMain : Inherits System.Windows.Forms.Form
 
 #End Region
 
+#Region "Register Button"
+
+	Private Sub ctxMenu_Register_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxMenu_Register.Click
+
+		Common.Forms.Register = New frmRegister
+		Common.Forms.Register.ShowDialog()
+
+	End Sub
+
+#End Region
+
 #Region "About Button"
 
 	Private Sub ctxMenu_About_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxMenu_About.Click

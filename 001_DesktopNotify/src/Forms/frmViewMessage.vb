@@ -38,7 +38,7 @@ Namespace Forms
 
             ' Only this button checks for unsaved edits; Escape and the window's close box close
             ' without asking, and the edits are lost.
-            If thisMessage.text <> txtMessage.Text Then
+            If thisMessage.Message <> txtMessage.Text Then
 
                 ' ask the user if the changes should be saved
                 If MessageBox.Show("Save the changes that were made to the message?", "Message Changed", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -46,7 +46,7 @@ Namespace Forms
                     ' remove the message and setup to save
                     Folders.Management.RemoveMessageFromFolder(thisMessage, "Default")
 
-                    thisMessage.text = txtMessage.Text
+                    thisMessage.Message = txtMessage.Text
 
                     Folders.Management.AddMessageToFolder(thisMessage, "Default", True, True)
 
@@ -70,7 +70,7 @@ Namespace Forms
             labBrowser.Text = thisMessage.Browser
             labReferrer.Text = thisMessage.Referrer
 
-            txtMessage.Text = thisMessage.text
+            txtMessage.Text = thisMessage.Message
 
             labStatus.Text = "Normal"
 
@@ -129,7 +129,7 @@ Namespace Forms
             text &= "Status     : " & labStatus.Text & vbCrLf & vbCrLf
             ' Later lines are indented 13 spaces to sit under the text after "Message    : ", so
             ' "hi" CRLF "there" comes out as "             hi" CRLF "             there".
-            text &= "Message    : [" & thisMessage.Size.ToString & " bytes]" & vbCrLf & "             " & thisMessage.text.Replace(vbCrLf, vbCrLf & "             ")
+            text &= "Message    : [" & thisMessage.Size.ToString & " bytes]" & vbCrLf & "             " & thisMessage.Message.Replace(vbCrLf, vbCrLf & "             ")
             ' copy it
             Windows.Forms.Clipboard.SetDataObject(text, True)
 
@@ -171,7 +171,7 @@ Namespace Forms
         Private Sub lnkEmail_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkEmail.LinkClicked
 
             ' Launch the default email client and user's email address
-            If lnkEmail.Text.Length > 0 Then Process.Start("mailto:" & Uri.EscapeDataString(thisMessage.Friend.Email).Replace("%40", "@") & "?body=" & Uri.EscapeDataString("> " & thisMessage.text.Replace(vbCrLf, vbCrLf & "> ") & vbCrLf & vbCrLf))
+            If lnkEmail.Text.Length > 0 Then Process.Start("mailto:" & Uri.EscapeDataString(thisMessage.Friend.Email).Replace("%40", "@") & "?body=" & Uri.EscapeDataString("> " & thisMessage.Message.Replace(vbCrLf, vbCrLf & "> ") & vbCrLf & vbCrLf))
 
         End Sub
 

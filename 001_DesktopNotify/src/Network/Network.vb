@@ -156,19 +156,19 @@ Namespace Network
                 End If
 
                 If haveReadMessage Then
-                    Message.Body &= Lines(index)
+                    Message.Message &= Lines(index)
                 End If
 
             Next
 
             If IsNotifyMessage Then
 
-                Message.Body = Message.Body.Substring(1)
-                Message.Body = Message.Body.Substring(0, Message.Body.Length - 1)
-                Message.Body = Message.Body.Replace(vbLf, vbNewLine)
+                Message.Message = Message.Message.Substring(1)
+                Message.Message = Message.Message.Substring(0, Message.Message.Length - 1)
+                Message.Message = Message.Message.Replace(vbLf, vbNewLine)
 
-                If Message.Body.ToLower.StartsWith("message=") Then
-                    Message.Body = Message.Body.Substring(8) ' Remove the "message=" header
+                If Message.Message.ToLower.StartsWith("message=") Then
+                    Message.Message = Message.Message.Substring(8) ' Remove the "message=" header
                 End If
 
                 Dim d As System.Net.IPEndPoint
@@ -193,7 +193,7 @@ Namespace Network
 
         Public Shared Function DoesMessageExist(ByVal Message As Collections.Message) As Boolean
             For Each oMessage As Collections.Message In Folders.Management.Inbox
-                If Message.Body = oMessage.Body Then
+                If Message.Message = oMessage.Message Then
                     If Message.Environment = oMessage.Environment Then
                         If Message.IPAddress = oMessage.IPAddress Then
                             If Message.Referrer = oMessage.Referrer Then
@@ -254,7 +254,7 @@ Namespace Network
 
             Dim tmpMessage As New Collections.Message
             tmpMessage.Friend.Name = tmpHTMLName
-            tmpMessage.Body = tmpHTMLMessage
+            tmpMessage.Message = tmpHTMLMessage
             tmpMessage.Browser = tmpHTMLBrowser
             tmpMessage.Environment = tmpHTMLEnvironment
             tmpMessage.IPAddress = tmpHTMLIPAddress
