@@ -51,7 +51,7 @@ Public Class Management
                 FileCheck = Nothing
                 Exit Sub
             End If
-            Reader = File.OpenText(Path.Combine(Common.Locations.Path.Settings, Folder) & ".txt")
+            Reader = New StringReader(File.ReadAllText(Path.Combine(Common.Locations.Path.Settings, Folder) & ".txt"))
             FileCheck = Nothing
             ' Renew the inbox
             Management.Inbox.Clear()
@@ -169,6 +169,8 @@ Public Class Management
         ElseIf Not SelectedObject Is Nothing Then
             SelectedObject.EnsureVisible()
         End If
+        ' The redraw drops the selection, so the buttons and context items follow it here.
+        GUI.Feedback.SetMessageControlState()
     End Sub
 #End Region
 End Class

@@ -1,0 +1,158 @@
+Imports DesktopNotify.Collections
+Imports DesktopNotify.Folders
+
+''' <summary>
+''' One test a job of the main window, each through the real frmMain and its listener.
+''' </summary>
+<TestCaseOrderer("DesktopNotify.Tests.ByName", "DesktopNotify.Tests")>
+Public Class JobTests : Implements IClassFixture(Of Program)
+
+    Private ReadOnly Property Main() As DesktopNotify.Forms.frmMain
+        Get
+            Return Program.Main
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub Job01_StartShowsTheNoticeOnceTheTreeAndListens()
+        Assert.Equal(1, Gui.Seen.FindAll(Function(Caption) Caption = "Listening").Count)
+        Assert.True(VellaZa.IO.File.INI.ReadBoolean("Messages", "First Time Listen", False, Common.Locations.File.Settings))
+        Assert.Equal("Websites/Default", Gui.Get(Function() Main.tvwFolders.Nodes(0).Text & "/" & Main.tvwFolders.Nodes(0).Nodes(0).Text))
+        Assert.NotNull(Gui.Get(Function() Main.NotifyIcon.Icon))
+        Assert.Contains("Thank you", Program.Post(Program.Visitor("Start", "up")))
+    End Sub
+
+    <Fact>
+    Public Sub Job02_ReceiveShowsSavesAndRepliesOnce()
+        Program.Receive()
+        Dim Body As String = Program.Visitor("Bob", "Hello there" & vbCrLf & "second line", "[your email]")
+        Assert.Contains("Thank you Bob for your message", Program.Post(Body))
+        Assert.Contains("Bob, a copy of the message you have sent already exists in the message box.", Program.Post(Body))
+        Assert.Equal(1, Gui.Get(Function() Main.lvwMessages.Items.Count))
+        Assert.True(Gui.Get(Function() Main.lvwMessages.Items(0).Font.Bold))
+        Assert.Equal("24 B", Gui.Get(Function() Main.lvwMessages.Items(0).SubItems(3).Text))
+        Dim Saved As String = Program.Inbox()
+        Assert.Contains("FROM=Bob" & vbTab & "EMAIL=" & vbTab & "MESSAGE=Hello there%CRLF%second line", Saved)
+        Assert.Contains("IPADDRESS=127.0.0.1", Saved)
+        Assert.Contains("REFERRER=http://site.example/page", Saved)
+    End Sub
+
+    <Fact>
+    Public Sub Job03_ReceiveIgnoresAPostWithoutTheNotifyHeaderOrALineBreak()
+        Program.Receive()
+        Assert.Equal("", Program.Post(Program.Visitor("Nobody", "x").Replace("header=notify", "header=other")))
+        Assert.Equal("", Program.Post("header=notify", False))
+        Assert.Equal(0, Gui.Get(Function() Main.lvwMessages.Items.Count))
+    End Sub
+
+    <Fact>
+    Public Sub Job16_InboxOnDiskLoadsUntilABadDate()
+        Dim Good As String = "STATE=-1" & vbTab & "FROM=Ann" & vbTab & "MESSAGE=one%CRLF%two" & vbTab & "DATE=" & New Date(2020, 1, 2).ToString
+        System.IO.File.WriteAllLines(System.IO.Path.Combine(Program.Folder, "Default.txt"), {Good, "", Good.Replace("STATE=-1", "STATE=0"), Good.Replace("DATE=", "DATE=never"), Good})
+        Gui.Run(Sub() Management.LoadFolderFromDisk("Default"))
+        Assert.Equal(2, Management.Inbox.Count)
+        Dim First As Message = Management.Inbox(0)
+        Assert.True(First.HasBeenRead)
+        Assert.False(CType(Management.Inbox(1), Message).HasBeenRead)
+        Assert.Equal("one" & vbCrLf & "two", First.Message)
+        Assert.Equal(New Date(2020, 1, 2), First.Date)
+        Dim Shown As String = Gui.Get(Function() Common.Forms.Exception.txtError.Text)
+        Assert.StartsWith("TRAPPED MESSAGE" & vbCrLf & "    Error while trying to load DEFAULT folder.", Shown)
+        Assert.Contains("STACKTRACE", Shown)
+        Gui.Run(Sub() Common.Forms.Exception.cmdClose.PerformClick())
+        Assert.Null(Common.Forms.Exception)
+    End Sub
+
+    <Fact>
+    Public Sub Job05_ViewShowsMarksReadAndFollowsTheSelection()
+        Program.Receive("Vic", "Wes")
+        Program.Select(0)
+        Gui.Raise(Main.lvwMessages, "OnDoubleClick", EventArgs.Empty)
+        Dim Viewer As DesktopNotify.Forms.frmViewMessage = Common.Forms.ViewMessage
+        Assert.Equal("Vic|Vic@example.com|127.0.0.1|Linux|Firefox|http://site.example/page|Hi from Vic|Normal",
+                     Gui.Get(Function() String.Join("|", Viewer.labName.Text, Viewer.lnkEmail.Text, Viewer.labIP.Text, Viewer.labEnvironment.Text,
+                                                    Viewer.labBrowser.Text, Viewer.labReferrer.Text, Viewer.txtMessage.Text, Viewer.labStatus.Text)))
+        Assert.False(Gui.Get(Function() Main.lvwMessages.Items(0).Font.Bold))
+        Assert.StartsWith("STATE=-1" & vbTab & "FROM=Vic", Program.Inbox())
+        Program.Select(1)
+        Assert.Equal("Wes", Gui.Get(Function() Viewer.labName.Text))
+        Gui.Raise(Viewer.txtMessage, "OnKeyUp", New KeyEventArgs(Keys.Escape))
+        Assert.Null(Common.Forms.ViewMessage)
+    End Sub
+
+    <Fact>
+    Public Sub Job06_EditAsksToSaveTheChangedText()
+        Program.Receive("Ed")
+        Program.Select(0)
+        Gui.Run(Sub() Main.ctxMessagesContext_ViewMessage.PerformClick())
+        Gui.OnDialog("Message Changed", DialogResult.No)
+        Gui.Run(Sub()
+                    Common.Forms.ViewMessage.txtMessage.Text = "Not kept"
+                    Common.Forms.ViewMessage.cmdClose.PerformClick()
+                End Sub)
+        Assert.Contains("MESSAGE=Hi from Ed" & vbTab, Program.Inbox())
+        Program.Select(0)
+        Gui.Run(Sub() Main.ctxMessagesContext_ViewMessage.PerformClick())
+        Gui.OnDialog("Message Changed", DialogResult.Yes)
+        Gui.Run(Sub()
+                    Common.Forms.ViewMessage.txtMessage.Text = "Edited" & vbCrLf & "twice"
+                    Common.Forms.ViewMessage.cmdClose.PerformClick()
+                End Sub)
+        Assert.Contains("MESSAGE=Edited%CRLF%twice" & vbTab, Program.Inbox())
+        Assert.Equal("13 B", Gui.Get(Function() Main.lvwMessages.Items(0).SubItems(3).Text))
+        Assert.Null(Common.Forms.ViewMessage)
+    End Sub
+
+    <Fact>
+    Public Sub Job09_MarkAsReadAndUnreadFollowTheSelection()
+        Program.Receive("Mo", "Ma")
+        Program.Select(0, 1)
+        Gui.Run(Sub() Main.ctxMessagesContext_MarkAsRead.PerformClick())
+        Assert.False(Gui.Get(Function() Main.lvwMessages.Items(0).Font.Bold Or Main.lvwMessages.Items(1).Font.Bold))
+        Assert.Equal(2, Program.Inbox().Split({"STATE=-1"}, StringSplitOptions.None).Length - 1)
+        Program.Select(1)
+        Gui.Run(Sub() Main.ctxContextMessages_MarkAsUnread.PerformClick())
+        Assert.True(Gui.Get(Function() Main.lvwMessages.Items(1).Font.Bold))
+        Assert.Contains("STATE=0" & vbTab & "FROM=Ma", Program.Inbox())
+    End Sub
+
+    <Fact>
+    Public Sub Job10_DeleteSelectedContextAndAllAfterConfirmation()
+        Program.Receive("D1", "D2", "D3", "D4")
+        Program.Select()
+        Assert.Equal("False False True", Gui.Get(Function() Main.cmdDeleteSelected.Enabled & " " & Main.ctxMessagesContext_DeleteMessage.Enabled & " " & Main.cmdDeleteAll.Enabled))
+        Program.Select(0, 1)
+        Assert.True(Gui.Get(Function() Main.cmdDeleteSelected.Enabled And Main.ctxMessagesContext_DeleteMessage.Enabled))
+        Gui.Run(Sub() Main.cmdDeleteSelected.PerformClick())
+        Program.Select(0)
+        Gui.Run(Sub() Main.ctxMessagesContext_DeleteMessage.PerformClick())
+        Assert.Equal("D4", Gui.Get(Function() Main.lvwMessages.Items(0).SubItems(1).Text))
+        Assert.DoesNotContain("FROM=D3", Program.Inbox())
+        Gui.OnDialog("Delete All Messages", DialogResult.No)
+        Gui.Run(Sub() Main.cmdDeleteAll.PerformClick())
+        Assert.Contains("FROM=D4", Program.Inbox())
+        Gui.OnDialog("Delete All Messages", DialogResult.Yes)
+        Gui.Run(Sub() Main.cmdDeleteAll.PerformClick())
+        Assert.Equal("", Program.Inbox())
+        Assert.Equal("0 False", Gui.Get(Function() Main.lvwMessages.Items.Count & " " & Main.cmdDeleteAll.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub Job11_ListManagementSavesColoursAndKeepsANameInBothListsAFriend()
+        Program.Receive("Alice", "Bob", "Eve")
+        Gui.Run(Sub() Main.ctxMenu_ListManagement.PerformClick())
+        Gui.Run(Sub()
+                    Common.Forms.ListManagement.txtFriends.Text = "Alice" & vbCrLf & "Bob"
+                    Common.Forms.ListManagement.txtBlacklist.Text = "Bob" & vbCrLf & "Eve" & vbCrLf
+                    Common.Forms.ListManagement.cmdClose.PerformClick()
+                End Sub)
+        Assert.Null(Common.Forms.ListManagement)
+        Assert.Equal({"NAME=Alice" & vbTab & "IPADDRESS=", "NAME=Bob" & vbTab & "IPADDRESS="}, System.IO.File.ReadAllLines(Common.Locations.File.Friends))
+        Assert.Equal({"NAME=Eve" & vbTab & "IPADDRESS="}, System.IO.File.ReadAllLines(Common.Locations.File.Blacklist))
+        Assert.Equal("FF DCFFDC|FF DCFFDC|FF FFDCDC", Gui.Get(Function() String.Join("|", Main.lvwMessages.Items.Cast(Of ListViewItem).Select(Function(Item) Hex(Item.SubItems(3).BackColor.ToArgb And &HFFFFFF).Insert(0, "FF ")))))
+        DesktopNotify.Lists.Friends.Clear()
+        DesktopNotify.Lists.Friends.Load()
+        Assert.Equal(2, DesktopNotify.Lists.Friends.List.Count)
+    End Sub
+
+End Class
