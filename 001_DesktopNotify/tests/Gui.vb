@@ -79,7 +79,7 @@ Public Class Gui
 
     Private Shared Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each Shown As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not Shown.Visible Then Continue For
+            If Shown.IsDisposed OrElse Not Shown.Visible Then Continue For
             Dim Reply As Action(Of Form) = Nothing
             SyncLock Answers
                 Dim Index As Integer = Answers.FindIndex(Function(Pair) Pair.Key = Shown.Text)

@@ -155,4 +155,77 @@ Public Class JobTests : Implements IClassFixture(Of Program)
         Assert.Equal(2, DesktopNotify.Lists.Friends.List.Count)
     End Sub
 
+    <Fact>
+    Public Sub Job12_RegisterOpensFromTheMenuAndRefusesWhatIsNotTheSerial()
+        Gui.Post(Sub() Main.ctxMenu_Register.PerformClick())
+        Gui.WaitFor(Function() Common.Forms.Register IsNot Nothing AndAlso Common.Forms.Register.Visible)
+        Gui.Run(Sub() Common.Forms.Register.Close())
+        Assert.Null(Common.Forms.Register)
+        Dim Register As New DesktopNotify.Forms.frmRegister
+        Common.Forms.Register = Register
+        For Each Attempt As String() In {({"Jane Sample", "0123456789ABCDEF0123456789ABCDEF", "Failure"}),
+                                         ({" Jane Sample ", "WRONG", "Failure"}),
+                                         ({"Jane", "", "NoSerialSpecified"}),
+                                         ({"", "WRONG", "NoNameSpecified"})}
+            Register.txtName.Text = Attempt(0)
+            Register.txtSerial.Text = Attempt(1)
+            Assert.Equal(Attempt(2), DesktopNotify.Common.Registration.DoRegistration().ToString)
+        Next
+        Assert.Equal("", Register.txtSerial.Text)
+        Register.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Job13_AboutShowsTheVersionAndCloses()
+        Gui.Post(Sub() Main.ctxMenu_About.PerformClick())
+        Gui.WaitFor(Function() Common.Forms.About IsNot Nothing AndAlso Common.Forms.About.Visible)
+        Assert.Matches("^.+ v\d", Gui.Get(Function() Common.Forms.About.labVersion.Text))
+        Gui.Run(Sub() Common.Forms.About.cmdClose.PerformClick())
+        Assert.Null(Common.Forms.About)
+    End Sub
+
+    <Fact>
+    Public Sub Job14_HideAndShowWithTheTrayAlertUntilTheWindowIsSeen()
+        Program.Receive()
+        Gui.Run(Sub() Main.cmdHide.PerformClick())
+        Assert.Equal("False Show Window", Gui.Get(Function() Main.Visible & " " & Main.ctxSystray_ShowHide.Text))
+        Program.Post(Program.Visitor("Tray", "ping"))
+        Threading.Thread.Sleep(1500)
+        Assert.True(Gui.Get(Function() Main.tmrSystray.Enabled))
+        Gui.Run(Sub() Main.ctxSystray_ShowHide.PerformClick())
+        Assert.Equal("True Hide Window", Gui.Get(Function() Main.Visible & " " & Main.ctxSystray_ShowHide.Text))
+        Gui.WaitFor(Function() Not Main.tmrSystray.Enabled)
+        Dim LeftClick As Reflection.MethodInfo = GetType(DesktopNotify.Forms.frmMain).GetMethod("NotifyIcon_MouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Gui.Run(Sub() LeftClick.Invoke(Main, {Main.NotifyIcon, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)}))
+        Assert.Equal("False Show Window", Gui.Get(Function() Main.Visible & " " & Main.ctxSystray_ShowHide.Text))
+        Gui.Run(Sub() LeftClick.Invoke(Main, {Main.NotifyIcon, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)}))
+        Assert.True(Gui.Get(Function() Main.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub Job15_FolderTreeRightClickTellsOfTheDefaultWebsite()
+        Gui.OnDialog("Default", DialogResult.OK)
+        Gui.Raise(Main.tvwFolders, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Assert.Equal("Default", Gui.Seen(Gui.Seen.Count - 1))
+    End Sub
+
+    <Fact>
+    Public Sub Job99_ExitSavesTheWindowAndTheNextStartRestoresIt()
+        Gui.Run(Sub()
+                    Main.WindowState = FormWindowState.Normal
+                    Main.SetBounds(40, 30, 700, 400)
+                    Main.lvwMessages.Columns(1).Width = 155
+                    Main.cmdExit.PerformClick()
+                End Sub)
+        Dim Settings As String = Common.Locations.File.Settings
+        Assert.Equal(700, VellaZa.IO.File.INI.ReadInteger("Interface - Window Metrics", "Width", 0, Settings))
+        Assert.Equal(155, VellaZa.IO.File.INI.ReadInteger("Interface - lvwMessages Column Widths", "lvwMessages(1).Width", 0, Settings))
+        Gui.Run(Sub()
+                    Common.Forms.Main = New DesktopNotify.Forms.frmMain
+                    Common.Forms.Main.Show()
+                End Sub)
+        Assert.Equal("40 700 400 155", Gui.Get(Function() Main.Left & " " & Main.Width & " " & Main.Height & " " & Main.lvwMessages.Columns(1).Width))
+        Gui.Run(Sub() Main.Close())
+    End Sub
+
 End Class
