@@ -146,7 +146,7 @@ Public Class Management
             End If
             If DesktopNotify.Lists.Friends.IsFriend(thisMessage.Friend) = True Then
                 ' Make item soft green if this friend is on the friend list
-                lvwItem.BackColor = Color.FromArgb(0, 220, 255, 220)
+                lvwItem.BackColor = Color.FromArgb(220, 255, 220)
                 ' Sub-items 0 to 3 are the message text plus the three columns added above.
                 lvwItem.SubItems(0).BackColor = lvwItem.BackColor
                 lvwItem.SubItems(1).BackColor = lvwItem.BackColor
@@ -156,7 +156,7 @@ Public Class Management
             ' This check runs after the friend check, so a sender on both lists shows red.
             If DesktopNotify.Lists.Blacklist.IsBlackListed(thisMessage.Friend) = True Then
                 ' Make item soft red if this friend is on the blacklist
-                lvwItem.BackColor = Color.FromArgb(0, 255, 220, 220)
+                lvwItem.BackColor = Color.FromArgb(255, 220, 220)
                 lvwItem.SubItems(0).BackColor = lvwItem.BackColor
                 lvwItem.SubItems(1).BackColor = lvwItem.BackColor
                 lvwItem.SubItems(2).BackColor = lvwItem.BackColor

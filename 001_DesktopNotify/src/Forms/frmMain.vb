@@ -74,6 +74,10 @@ Public Class frmMain : Inherits System.Windows.Forms.Form
 
 		Network.Core.Primary.Close()
 
+		' The tray icon is taken down here, while the message loop still runs; left to the
+		' finalizer, Mono's X11 tray can block it and keep the process alive after Exit.
+		NotifyIcon.Visible = False
+
 	End Sub
 
 	''' <summary>
