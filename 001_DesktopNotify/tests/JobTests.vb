@@ -46,6 +46,24 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
+    Public Sub Job04_ReceiveTakesEveryLineBreakValuesWithEqualsNoMessageAndOutlivesADroppedClient()
+        Program.Receive()
+        Using Dropped As New Net.Sockets.TcpClient("127.0.0.1", 7070)
+            Dropped.LingerState = New Net.Sockets.LingerOption(True, 0)
+            Dim Request As Byte() = Text.Encoding.ASCII.GetBytes(Program.Visitor("Gone", "bye"))
+            Dropped.GetStream.Write(Request, 0, Request.Length)
+        End Using
+        Assert.Contains("Thank you Lf", Program.Post(Program.Visitor("Lf", "one" & vbLf & "two").Replace(vbCrLf, vbLf).Replace("page", "page?a=1")))
+        Assert.Contains("Thank you Cr", Program.Post(Program.Visitor("Cr", "Hi").Replace(vbCrLf, vbCr)))
+        Assert.Contains("Thank you None", Program.Post("header=notify" & vbCrLf & "username=None" & vbCrLf))
+        Dim Saved As String = Program.Inbox()
+        Assert.Contains("FROM=Lf" & vbTab & "EMAIL=" & vbTab & "MESSAGE=one%CRLF%two" & vbTab, Saved)
+        Assert.Contains("REFERRER=http://site.example/page?a=1" & vbTab, Saved)
+        Assert.Contains("FROM=Cr" & vbTab & "EMAIL=" & vbTab & "MESSAGE=Hi" & vbTab, Saved)
+        Assert.Contains("FROM=None" & vbTab & "EMAIL=" & vbTab & "MESSAGE=" & vbTab, Saved)
+    End Sub
+
+    <Fact>
     Public Sub Job16_InboxOnDiskLoadsUntilABadDate()
         Dim Good As String = "STATE=-1" & vbTab & "FROM=Ann" & vbTab & "MESSAGE=one%CRLF%two" & vbTab & "DATE=" & New Date(2020, 1, 2).ToString
         System.IO.File.WriteAllLines(System.IO.Path.Combine(Program.Folder, "Default.txt"), {Good, "", Good.Replace("STATE=-1", "STATE=0"), Good.Replace("DATE=", "DATE=never"), Good})
@@ -153,6 +171,13 @@ Public Class JobTests : Implements IClassFixture(Of Program)
         DesktopNotify.Lists.Friends.Clear()
         DesktopNotify.Lists.Friends.Load()
         Assert.Equal(2, DesktopNotify.Lists.Friends.List.Count)
+        Gui.Run(Sub() Main.ctxMenu_ListManagement.PerformClick())
+        Gui.Run(Sub()
+                    Common.Forms.ListManagement.txtFriends.Text = "Alice" & vbCrLf & "Bob" & vbCrLf & "Eve"
+                    Common.Forms.ListManagement.txtBlacklist.Text = ""
+                    Common.Forms.ListManagement.cmdClose.PerformClick()
+                End Sub)
+        Assert.Contains("NAME=Eve" & vbTab & "IPADDRESS=", System.IO.File.ReadAllLines(Common.Locations.File.Friends))
     End Sub
 
     <Fact>

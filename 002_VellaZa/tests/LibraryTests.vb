@@ -44,6 +44,7 @@ Public Class LibraryTests
     <Fact>
     Public Sub FileValidatesNamesAndWritesWhatItReadsBack()
         Assert.Equal("a b.txt", VellaZa.File.General.ValidateFilename(" <a b?.txt|> "))
+        Assert.Equal("ab.txt", VellaZa.File.General.ValidateFilename("a*b.txt"))
         Assert.Equal("", VellaZa.File.Input.FileToString(System.IO.Path.Combine(System.IO.Path.GetTempPath, "missing-vellaza.txt")))
         Dim Name As String = System.IO.Path.GetTempFileName
         VellaZa.File.Output.DataToFile("text", Name)

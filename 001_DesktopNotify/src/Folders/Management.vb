@@ -66,9 +66,9 @@ Public Class Management
                     ' unread.
                     thisMessage.HasBeenRead = (VellaZa.String.Parse.GetValue(FileData, "STATE", vbTab, "=") = "-1")
                     thisMessage.Message = VellaZa.String.Parse.GetValue(FileData, "MESSAGE", vbTab, "=")
-                    ' Line breaks are stored as %CRLF% because each message must fit on one line
-                    ' of the file.
-                    thisMessage.Message = thisMessage.Message.Replace("%CRLF%", vbCrLf)
+                    ' Line breaks are stored as %CRLF% and tabs as %TAB% because each message must
+                    ' fit on one line of the file, whose fields tabs separate.
+                    thisMessage.Message = thisMessage.Message.Replace("%CRLF%", vbCrLf).Replace("%TAB%", vbTab)
                     thisMessage.Friend.Name = VellaZa.String.Parse.GetValue(FileData, "FROM", vbTab, "=")
                     thisMessage.Friend.Email = VellaZa.String.Parse.GetValue(FileData, "EMAIL", vbTab, "=")
                     thisMessage.Browser = VellaZa.String.Parse.GetValue(FileData, "BROWSER", vbTab, "=")
@@ -104,7 +104,7 @@ Public Class Management
                     Writer.WriteLine("STATE=" & CStr(VellaZa.Convert.Numberic.BooleanToValue(thisMessage.HasBeenRead)) & vbTab & _
                         "FROM=" & thisMessage.Friend.Name & vbTab & _
                         "EMAIL=" & thisMessage.Friend.Email & vbTab & _
-                        "MESSAGE=" & thisMessage.Message.Replace(vbCrLf, "%CRLF%") & vbTab & _
+                        "MESSAGE=" & thisMessage.Message.Replace(vbCrLf, "%CRLF%").Replace(vbLf, "%CRLF%").Replace(vbTab, "%TAB%") & vbTab & _
                         "BROWSER=" & thisMessage.Browser & vbTab & _
                         "ENVIRONMENT=" & thisMessage.Environment & vbTab & _
                         "IPADDRESS=" & thisMessage.Friend.IPAddress & vbTab & _
@@ -137,6 +137,7 @@ Public Class Management
             lvwItem.UseItemStyleForSubItems = False
             lvwItem.Text = thisMessage.Message.Replace(vbCrLf, " ")
             lvwItem.Tag = thisMessage
+            If Not SelectedObject Is Nothing AndAlso SelectedObject.Tag Is thisMessage Then SelectedObject = lvwItem
             lvwItem.SubItems.Add(thisMessage.Friend.Name)
             lvwItem.SubItems.Add(thisMessage.Date.ToString)
             lvwItem.SubItems.Add(thisMessage.Size.ToString & " B")

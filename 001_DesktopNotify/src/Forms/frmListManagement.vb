@@ -12,9 +12,10 @@ Public Class frmListManagement
         Common.Forms.ListManagement = Nothing
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
-        ' Order matters: friends are checked against the blacklist still holding its old entries,
-        ' then the blacklist against the rebuilt friends. A new name typed in both boxes ends up
-        ' only a friend.
+        ' Order matters: the old blacklist is emptied first, so a name moved from it to the friends
+        ' is kept, then the blacklist is checked against the rebuilt friends. A name typed in both
+        ' boxes ends up only a friend.
+        Call Lists.Blacklist.Clear()
         Call AddFriends()
         Call AddBlacklist()
 

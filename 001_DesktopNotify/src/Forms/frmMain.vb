@@ -242,7 +242,9 @@ Public Class frmMain : Inherits System.Windows.Forms.Form
 	Private Sub ctxMenu_About_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxMenu_About.Click
 
 		Common.Forms.About = New frmAbout
-		Common.Forms.About.ShowDialog()
+		Using About As frmAbout = Common.Forms.About
+			About.ShowDialog()
+		End Using
 
 	End Sub
 
@@ -420,7 +422,8 @@ Public Class frmMain : Inherits System.Windows.Forms.Form
 	''' <summary>
 	''' Each CRLF in the message becomes %0D%0A followed by "&gt; ", so every line is quoted, and
 	''' two blank lines follow for the reply. For example, "Hi" CRLF "Bye" gives the body "&gt;
-	''' Hi%0D%0A&gt; Bye%0D%0A%0D%0A".
+	''' Hi%0D%0A&gt; Bye%0D%0A%0D%0A". The text is percent-encoded first, so an ampersand, hash or
+	''' percent sign in it stays in the body.
 	''' </summary>
 	Private Sub cmdReplyViaEMail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdReplyViaEMail.Click
 
@@ -433,7 +436,7 @@ Public Class frmMain : Inherits System.Windows.Forms.Form
 			If message Is Nothing Then Exit Sub
 
 			'Start the default EMail application with a prefilled mailto Link... Magic!
-			System.Diagnostics.Process.Start("mailto:" & message.Friend.Email & "?body=" & "> " & message.Message.Replace(vbCrLf, "%0D%0A" & "> ") & "%0D%0A%0D%0A")
+			System.Diagnostics.Process.Start("mailto:" & message.Friend.Email & "?body=" & "> " & Uri.EscapeDataString(message.Message).Replace("%0D%0A", "%0D%0A" & "> ") & "%0D%0A%0D%0A")
 
 		End If
 

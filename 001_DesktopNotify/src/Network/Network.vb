@@ -51,7 +51,7 @@ Namespace Network
             While Not doQuit
                 Application.DoEvents()
                 If forceQuit Then
-                    Exit Sub
+                    Exit While
                 End If
 
                 If masterSocket.Pending Then
@@ -61,35 +61,42 @@ Namespace Network
 
                     Try
                         If forceQuit Then
-                            Exit Sub
+                            Exit While
                         End If
                     Catch ex As Exception
                         Exit Sub
                     End Try
 
                     clientSocket = masterSocket.AcceptSocket()
-                    clientStream = New NetworkStream(clientSocket, IO.FileAccess.ReadWrite)
+                    Try
+                        clientStream = New NetworkStream(clientSocket, IO.FileAccess.ReadWrite)
 
-                    bytesRead = clientStream.Read(bytes, 0, bytes.Length)
-                    While (bytesRead <> 0)
-                        data &= System.Text.ASCIIEncoding.ASCII.GetString(bytes, 0, bytesRead)
-                        If clientStream.DataAvailable Then
-                            bytesRead = clientStream.Read(bytes, 0, bytes.Length)
-                        Else
-                            bytesRead = 0
-                        End If
-                    End While
+                        bytesRead = clientStream.Read(bytes, 0, bytes.Length)
+                        While (bytesRead <> 0)
+                            data &= System.Text.ASCIIEncoding.ASCII.GetString(bytes, 0, bytesRead)
+                            If clientStream.DataAvailable Then
+                                bytesRead = clientStream.Read(bytes, 0, bytes.Length)
+                            Else
+                                bytesRead = 0
+                            End If
+                        End While
 
-                    ProcessIncoming.RawMessage(data, clientStream, clientSocket)
+                        ProcessIncoming.RawMessage(data, clientStream, clientSocket)
 
-                    data = ""
-                    bytesRead = 0
+                        data = ""
+                        bytesRead = 0
 
-                    clientSocket.Shutdown(SocketShutdown.Both)
-                    Application.DoEvents()
-                    clientSocket.Close()
-                    Application.DoEvents()
-                    clientSocket = Nothing
+                        clientSocket.Shutdown(SocketShutdown.Both)
+                        Application.DoEvents()
+                        clientSocket.Close()
+                        Application.DoEvents()
+                        clientSocket = Nothing
+                    Catch ex As Exception
+                        ' A client that drops its connection loses only its own message; listening
+                        ' goes on.
+                        data = ""
+                        clientSocket.Close()
+                    End Try
                 End If
             End While
 
@@ -109,6 +116,9 @@ Namespace Network
             Dim IsNotifyMessage As Boolean = False
             Dim haveReadMessage As Boolean = False
 
+            ' Lines may end in CRLF, LF or CR alone; each becomes CRLF, the form that the message
+            ' body below is cut from.
+            Data = Data.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Replace(vbLf, vbNewLine)
             If Data.IndexOf(vbNewLine) = -1 Then
                 If Data.IndexOf(vbCr) = -1 Then
                     If Data.IndexOf(vbLf) = -1 Then
@@ -126,7 +136,7 @@ Namespace Network
             Dim index As Integer = 0
             For index = 0 To Lines.Length - 1
 
-                Dim chkvals() As String = Lines(index).Replace(vbLf, "").Split("=")
+                Dim chkvals() As String = Lines(index).Replace(vbLf, "").Split(New Char() {"="c}, 2)
 
                 If chkvals.Length > 1 Then
                     Select Case chkvals(0).ToLower
@@ -163,8 +173,8 @@ Namespace Network
 
             If IsNotifyMessage Then
 
-                Message.Message = Message.Message.Substring(1)
-                Message.Message = Message.Message.Substring(0, Message.Message.Length - 1)
+                If Message.Message.StartsWith(vbLf) Then Message.Message = Message.Message.Substring(1)
+                If Message.Message.EndsWith(vbLf) Then Message.Message = Message.Message.Substring(0, Message.Message.Length - 1)
                 Message.Message = Message.Message.Replace(vbLf, vbNewLine)
 
                 If Message.Message.ToLower.StartsWith("message=") Then

@@ -19,6 +19,7 @@ Namespace File
             Result = Result.Replace("<", "")
             Result = Result.Replace(">", "")
             Result = Result.Replace("?", "")
+            Result = Result.Replace("*", "")
             Result = Result.Replace(":", "")
             Result = Result.Replace("/", "")
             Result = Result.Replace("\", "")

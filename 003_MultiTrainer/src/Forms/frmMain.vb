@@ -7,7 +7,9 @@ Public Class frmMain
 
     Private Sub cmdAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAbout.Click
         Common.Forms.About = New frmAbout
-        Common.Forms.About.ShowDialog()
+        Using About As frmAbout = Common.Forms.About
+            About.ShowDialog()
+        End Using
     End Sub
 
 End Class

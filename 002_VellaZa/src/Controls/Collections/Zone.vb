@@ -39,6 +39,7 @@ Namespace Controls.Collections
 
         Sub New(ByVal Cirle As newCircle)
             Me.Circle = Cirle
+            Me.ZoneType = ZoneTypeENum.Circle
         End Sub
 
         ''' <summary>
@@ -169,8 +170,8 @@ Namespace Controls.Collections
         End Sub
 
         ''' <summary>
-        ''' New zones default to Rectangle, so a zone built from a circle must also have ZoneType
-        ''' set to Circle.
+        ''' New zones default to Rectangle; the constructor that takes a circle sets ZoneType to
+        ''' Circle.
         ''' </summary>
         Private _ZoneType As ZoneTypeENum = ZoneTypeENum.Rectangle
         <ComponentModel.Browsable(False), ComponentModel.Description(""), ComponentModel.DefaultValue(0), ComponentModel.Category("")> _
