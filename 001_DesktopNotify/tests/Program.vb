@@ -78,10 +78,10 @@ Public Class Program
 End Class
 
 ''' <summary>
-''' Runs the tests in the order of their names, so that Exit comes last.
+''' Runs the tests in the order that they are written in, so that Exit comes last.
 ''' </summary>
-Public Class ByName : Implements Xunit.Sdk.ITestCaseOrderer
+Public Class InDeclarationOrder : Implements Xunit.Sdk.ITestCaseOrderer
     Public Function OrderTestCases(Of T As Xunit.Abstractions.ITestCase)(ByVal Cases As IEnumerable(Of T)) As IEnumerable(Of T) Implements Xunit.Sdk.ITestCaseOrderer.OrderTestCases
-        Return Cases.OrderBy(Function(Test) Test.TestMethod.Method.Name)
+        Return Cases.OrderBy(Function(Test) DirectCast(Test.TestMethod.Method, Xunit.Abstractions.IReflectionMethodInfo).MethodInfo.MetadataToken)
     End Function
 End Class

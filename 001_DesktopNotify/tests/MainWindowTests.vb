@@ -4,8 +4,8 @@ Imports DesktopNotify.Folders
 ''' <summary>
 ''' One test a job of the main window, each through the real frmMain and its listener.
 ''' </summary>
-<TestCaseOrderer("DesktopNotify.Tests.ByName", "DesktopNotify.Tests")>
-Public Class JobTests : Implements IClassFixture(Of Program)
+<TestCaseOrderer("DesktopNotify.Tests.InDeclarationOrder", "DesktopNotify.Tests")>
+Public Class MainWindowTests : Implements IClassFixture(Of Program)
 
     Private ReadOnly Property Main() As DesktopNotify.Forms.frmMain
         Get
@@ -14,7 +14,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Property
 
     <Fact>
-    Public Sub Job01_StartShowsTheNoticeOnceTheTreeAndListens()
+    Public Sub StartShowsTheNoticeOnceTheTreeAndListens()
         Assert.Equal(1, Gui.Seen.FindAll(Function(Caption) Caption = "Listening").Count)
         Assert.True(VellaZa.IO.File.INI.ReadBoolean("Messages", "First Time Listen", False, Common.Locations.File.Settings))
         Assert.Equal("Websites/Default", Gui.Get(Function() Main.tvwFolders.Nodes(0).Text & "/" & Main.tvwFolders.Nodes(0).Nodes(0).Text))
@@ -23,7 +23,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job02_ReceiveShowsSavesAndRepliesOnce()
+    Public Sub ReceiveShowsSavesAndRepliesOnce()
         Program.Receive()
         Dim Body As String = Program.Visitor("Bob", "Hello there" & vbCrLf & "second line", "[your email]")
         Assert.Contains("Thank you Bob for your message", Program.Post(Body))
@@ -38,7 +38,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job03_ReceiveIgnoresAPostWithoutTheNotifyHeaderOrALineBreak()
+    Public Sub ReceiveIgnoresAPostWithoutTheNotifyHeaderOrALineBreak()
         Program.Receive()
         Assert.Equal("", Program.Post(Program.Visitor("Nobody", "x").Replace("header=notify", "header=other")))
         Assert.Equal("", Program.Post("header=notify", False))
@@ -46,7 +46,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job04_ReceiveTakesEveryLineBreakValuesWithEqualsNoMessageAndOutlivesADroppedClient()
+    Public Sub ReceiveTakesEveryLineBreakValuesWithEqualsNoMessageAndOutlivesADroppedClient()
         Program.Receive()
         Using Dropped As New Net.Sockets.TcpClient("127.0.0.1", 7070)
             Dropped.LingerState = New Net.Sockets.LingerOption(True, 0)
@@ -64,25 +64,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job16_InboxOnDiskLoadsUntilABadDate()
-        Dim Good As String = "STATE=-1" & vbTab & "FROM=Ann" & vbTab & "MESSAGE=one%CRLF%two" & vbTab & "DATE=" & New Date(2020, 1, 2).ToString
-        System.IO.File.WriteAllLines(System.IO.Path.Combine(Program.Folder, "Default.txt"), {Good, "", Good.Replace("STATE=-1", "STATE=0"), Good.Replace("DATE=", "DATE=never"), Good})
-        Gui.Run(Sub() Management.LoadFolderFromDisk("Default"))
-        Assert.Equal(2, Management.Inbox.Count)
-        Dim First As Message = Management.Inbox(0)
-        Assert.True(First.HasBeenRead)
-        Assert.False(CType(Management.Inbox(1), Message).HasBeenRead)
-        Assert.Equal("one" & vbCrLf & "two", First.Message)
-        Assert.Equal(New Date(2020, 1, 2), First.Date)
-        Dim Shown As String = Gui.Get(Function() Common.Forms.Exception.txtError.Text)
-        Assert.StartsWith("TRAPPED MESSAGE" & vbCrLf & "    Error while trying to load DEFAULT folder.", Shown)
-        Assert.Contains("STACKTRACE", Shown)
-        Gui.Run(Sub() Common.Forms.Exception.cmdClose.PerformClick())
-        Assert.Null(Common.Forms.Exception)
-    End Sub
-
-    <Fact>
-    Public Sub Job05_ViewShowsMarksReadAndFollowsTheSelection()
+    Public Sub ViewShowsMarksReadAndFollowsTheSelection()
         Program.Receive("Vic", "Wes")
         Program.Select(0)
         Gui.Raise(Main.lvwMessages, "OnDoubleClick", EventArgs.Empty)
@@ -99,7 +81,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job06_EditAsksToSaveTheChangedText()
+    Public Sub EditAsksToSaveTheChangedText()
         Program.Receive("Ed")
         Program.Select(0)
         Gui.Run(Sub() Main.ctxMessagesContext_ViewMessage.PerformClick())
@@ -122,7 +104,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job09_MarkAsReadAndUnreadFollowTheSelection()
+    Public Sub MarkAsReadAndUnreadFollowTheSelection()
         Program.Receive("Mo", "Ma")
         Program.Select(0, 1)
         Gui.Run(Sub() Main.ctxMessagesContext_MarkAsRead.PerformClick())
@@ -135,7 +117,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job10_DeleteSelectedContextAndAllAfterConfirmation()
+    Public Sub DeleteSelectedContextAndAllAfterConfirmation()
         Program.Receive("D1", "D2", "D3", "D4")
         Program.Select()
         Assert.Equal("False False True", Gui.Get(Function() Main.cmdDeleteSelected.Enabled & " " & Main.ctxMessagesContext_DeleteMessage.Enabled & " " & Main.cmdDeleteAll.Enabled))
@@ -156,7 +138,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job11_ListManagementSavesColoursAndKeepsANameInBothListsAFriend()
+    Public Sub ListManagementSavesColoursAndKeepsANameInBothListsAFriend()
         Program.Receive("Alice", "Bob", "Eve")
         Gui.Run(Sub() Main.ctxMenu_ListManagement.PerformClick())
         Gui.Run(Sub()
@@ -181,7 +163,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job12_RegisterOpensFromTheMenuAndRefusesWhatIsNotTheSerial()
+    Public Sub RegisterOpensFromTheMenuAndRefusesWhatIsNotTheSerial()
         Gui.Post(Sub() Main.ctxMenu_Register.PerformClick())
         Gui.WaitFor(Function() Common.Forms.Register IsNot Nothing AndAlso Common.Forms.Register.Visible)
         Gui.Run(Sub() Common.Forms.Register.Close())
@@ -201,7 +183,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job13_AboutShowsTheVersionAndCloses()
+    Public Sub AboutShowsTheVersionAndCloses()
         Gui.Post(Sub() Main.ctxMenu_About.PerformClick())
         Gui.WaitFor(Function() Common.Forms.About IsNot Nothing AndAlso Common.Forms.About.Visible)
         Assert.Matches("^.+ v\d", Gui.Get(Function() Common.Forms.About.labVersion.Text))
@@ -210,7 +192,7 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job14_HideAndShowWithTheTrayAlertUntilTheWindowIsSeen()
+    Public Sub HideAndShowWithTheTrayAlertUntilTheWindowIsSeen()
         Program.Receive()
         Gui.Run(Sub() Main.cmdHide.PerformClick())
         Assert.Equal("False Show Window", Gui.Get(Function() Main.Visible & " " & Main.ctxSystray_ShowHide.Text))
@@ -228,14 +210,32 @@ Public Class JobTests : Implements IClassFixture(Of Program)
     End Sub
 
     <Fact>
-    Public Sub Job15_FolderTreeRightClickTellsOfTheDefaultWebsite()
+    Public Sub FolderTreeRightClickTellsOfTheDefaultWebsite()
         Gui.OnDialog("Default", DialogResult.OK)
         Gui.Raise(Main.tvwFolders, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
         Assert.Equal("Default", Gui.Seen(Gui.Seen.Count - 1))
     End Sub
 
     <Fact>
-    Public Sub Job99_ExitSavesTheWindowAndTheNextStartRestoresIt()
+    Public Sub InboxOnDiskLoadsUntilABadDate()
+        Dim Good As String = "STATE=-1" & vbTab & "FROM=Ann" & vbTab & "MESSAGE=one%CRLF%two" & vbTab & "DATE=" & New Date(2020, 1, 2).ToString
+        System.IO.File.WriteAllLines(System.IO.Path.Combine(Program.Folder, "Default.txt"), {Good, "", Good.Replace("STATE=-1", "STATE=0"), Good.Replace("DATE=", "DATE=never"), Good})
+        Gui.Run(Sub() Management.LoadFolderFromDisk("Default"))
+        Assert.Equal(2, Management.Inbox.Count)
+        Dim First As Message = Management.Inbox(0)
+        Assert.True(First.HasBeenRead)
+        Assert.False(CType(Management.Inbox(1), Message).HasBeenRead)
+        Assert.Equal("one" & vbCrLf & "two", First.Message)
+        Assert.Equal(New Date(2020, 1, 2), First.Date)
+        Dim Shown As String = Gui.Get(Function() Common.Forms.Exception.txtError.Text)
+        Assert.StartsWith("TRAPPED MESSAGE" & vbCrLf & "    Error while trying to load DEFAULT folder.", Shown)
+        Assert.Contains("STACKTRACE", Shown)
+        Gui.Run(Sub() Common.Forms.Exception.cmdClose.PerformClick())
+        Assert.Null(Common.Forms.Exception)
+    End Sub
+
+    <Fact>
+    Public Sub ExitSavesTheWindowAndTheNextStartRestoresIt()
         Gui.Run(Sub()
                     Main.WindowState = FormWindowState.Normal
                     Main.SetBounds(40, 30, 700, 400)
