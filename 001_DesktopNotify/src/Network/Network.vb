@@ -44,10 +44,8 @@ Namespace Network
         Private Sub Accept()
             Dim bytes() As Byte
             Dim data As String
-            Dim lastSocketCount As Integer = 0
             bytes = New Byte(2048) {}
 
-            Dim tmp As Boolean = False
             While Not doQuit
                 Application.DoEvents()
                 If forceQuit Then
@@ -110,7 +108,6 @@ Namespace Network
 
         Public Shared Sub RawMessage(ByVal Data As String, ByVal Stream As NetworkStream, ByVal Socket As Socket)
             Dim Lines() As String
-            Dim data2 As String = ""
 
             Dim Message As New Collections.Message
             Dim IsNotifyMessage As Boolean = False
