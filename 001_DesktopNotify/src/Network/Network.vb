@@ -117,15 +117,7 @@ Namespace Network
             ' body below is cut from.
             Data = Data.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Replace(vbLf, vbNewLine)
             If Data.IndexOf(vbNewLine) = -1 Then
-                If Data.IndexOf(vbCr) = -1 Then
-                    If Data.IndexOf(vbLf) = -1 Then
-                        Exit Sub
-                    Else
-                        Lines = Data.Split(vbLf)
-                    End If
-                Else
-                    Lines = Data.Split(vbCr)
-                End If
+                Exit Sub
             Else
                 Lines = Data.Split(vbCr)
             End If
